@@ -96,7 +96,6 @@ Partial Class frmMain
         Me.MinimizeBox = False
         Me.MinimumSize = New System.Drawing.Size(0, 20)
         Me.Name = "frmMain"
-        Me.ShowIcon = False
         Me.ShowInTaskbar = False
         Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide
         Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual

@@ -267,19 +267,7 @@ Partial Public Class frmMain
                 h = CInt(w / WidthPerHeight)
             End If
 
-            '最小サイズ
-            If MinimumSize.Width / Math.Max(MinimumSize.Height, 1) > WidthPerHeight Then
-                If w < MinimumSize.Width Then
-                    w = MinimumSize.Width
-                    h = CInt(w / WidthPerHeight)
-                End If
-            ElseIf h < MinimumSize.Height Then
-                h = MinimumSize.Height
-                w = CInt(h * WidthPerHeight)
-            End If
-
-            Me.Width = w
-            Me.Height = h
+            SetFormSize(w, h)
             ' When dragging a left or top edge, the opposite edge stays where it was at drag
             ' start.
             If DragTypeX = DragTypes.Minus Then
@@ -294,6 +282,23 @@ Partial Public Class frmMain
             ResizeGraphicsPath()
             Me.Refresh()
         End If
+    End Sub
+
+    ''' <summary> 最小サイズを保ってフォームの大きさを変える </summary>
+    Private Sub SetFormSize(ByVal w As Integer, ByVal h As Integer)
+        '最小サイズ
+        If MinimumSize.Width / Math.Max(MinimumSize.Height, 1) > WidthPerHeight Then
+            If w < MinimumSize.Width Then
+                w = MinimumSize.Width
+                h = CInt(w / WidthPerHeight)
+            End If
+        ElseIf h < MinimumSize.Height Then
+            h = MinimumSize.Height
+            w = CInt(h * WidthPerHeight)
+        End If
+
+        Me.Width = w
+        Me.Height = h
     End Sub
 #End Region
 
@@ -511,6 +516,45 @@ Partial Public Class frmMain
             matrix.Translate(-ViewGPNums(i).GetBounds.X, offset)
             ViewGPNums(i).Transform(matrix)
         Next
+    End Sub
+
+    ''' <summary> 設定をクロックに反映する </summary>
+    Private Sub MergeFromConfig()
+
+        ViewFontFamily = New FontFamily(Config.FontName)
+        ViewStyle = FontStyle.Regular
+        If Config.Bold Then ViewStyle = ViewStyle Or FontStyle.Bold
+        If Config.Italic Then ViewStyle = ViewStyle Or FontStyle.Italic
+        FontColor = Color.FromArgb(Config.FontColorArgb)
+        EdgeColor = Color.FromArgb(Config.EdgeColorArgb)
+        Me.TopMost = Config.TopMost
+        ' Interval は 1 以上でなければならない (待機時間が 0 のときは TimerDelay を使わない)
+        TimerDelay.Interval = Math.Max(CInt(Config.InvisibleDelay * 1000), 1)
+
+        '等倍のクロックの大きさを測る (数字の枠は 0-9 で一番広い幅、両側に ViewMergin)
+        Dim RectF As RectangleF = GetGraphicsPath(":", Config.FontSize).GetBounds
+        ViewSepFontWidth = RectF.Width + ViewMergin * 2
+        ViewAllFontWidth = 0
+        For i As Integer = 0 To 9
+            Dim NumRectF As RectangleF = GetGraphicsPath(i.ToString, Config.FontSize).GetBounds
+            ViewAllFontWidth = Math.Max(ViewAllFontWidth, NumRectF.Width + ViewMergin * 2)
+            RectF = RectangleF.Union(RectF, NumRectF)
+        Next
+
+        '縁の分の余白 (左右・上下)
+        Dim Border As Single = (Config.EdgeWidth + 1) * 2
+        If Config.VisibleSecond Then
+            ViewAllSize = New SizeF(ViewAllFontWidth * 6 + ViewSepFontWidth * 2 + Border, RectF.Height + Border)
+        Else
+            ViewAllSize = New SizeF(ViewAllFontWidth * 4 + ViewSepFontWidth + Border, RectF.Height + Border)
+        End If
+        WidthPerHeight = ViewAllSize.Width / ViewAllSize.Height
+
+        '縦横比を保つ
+        SetFormSize(Me.Width, CInt(Me.Width / WidthPerHeight))
+        ResizeGraphicsPath()
+        Me.Refresh()
+
     End Sub
 
     Private Function GPTransClone(ByVal gp As Drawing2D.GraphicsPath, ByVal x As Single, ByVal y As Single) As Drawing2D.GraphicsPath
