@@ -2,7 +2,7 @@ Public Class ClockTests
     Inherits FormsTest
 
     <Fact>
-    Public Sub FaceIsFilledAndOutlinedInsideTheWindowAndSecondsWidenIt()
+    Public Sub FaceIsFilledOutlinedAndFramedUnderThePointerAndSecondsWidenIt()
         Configuration.Save(New Configuration With {.FontColorArgb = Color.Red.ToArgb, .EdgeColorArgb = Color.Blue.ToArgb, .EdgeWidth = 2})
         Using clock As New frmMain
             Dim face As New Bitmap(clock.Width, clock.Height)
@@ -18,6 +18,15 @@ Public Class ClockTests
             Assert.Contains(Color.Blue.ToArgb, inside)
             ' 縁取りの角 (マイター) は端まで届くことがあるが、文字の塗りは窓の中に収まる
             Assert.DoesNotContain(Color.Red.ToArgb, border)
+
+            ' ポインタが上にある間は縁の色の枠を描く
+            Assert.NotEqual(Color.Blue.ToArgb, face.GetPixel(1, face.Height \ 2).ToArgb)
+            clock.Show()
+            clock.Location = New Point(50, 50)
+            Cursor.Position = New Point(60, 55)
+            WaitFor(Function() False, 300)
+            clock.DrawToBitmap(face, New Rectangle(Point.Empty, clock.Size))
+            Assert.Equal(Color.Blue.ToArgb, face.GetPixel(1, face.Height \ 2).ToArgb)
 
             Dim withSeconds As Double = clock.Width / clock.Height
             OpenConfig(clock).chkVisibleSecond.Checked = False
