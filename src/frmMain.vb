@@ -109,6 +109,9 @@ Partial Public Class frmMain
         My.Settings.frmMain_Size = Me.Size
         My.Settings.Save()
 
+        'トレイアイコンを消す (Mono では components に入らず、後始末がファイナライザに残ってプロセスが終わらない)
+        Me.NotifyIcon1.Visible = False
+
     End Sub
     ''' <summary> フォームが閉じられるときに発生するイベントハンドラ </summary>
     Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

@@ -17,6 +17,8 @@ Public Class MenuTests
         ' Main と同じようにメッセージループで動かし、終了でループが終わる
         Application.Run(first)
         Assert.True(first.IsDisposed)
+        ' トレイアイコンも消えている (残るとプロセスが終わらない)
+        Assert.False(first.NotifyIcon1.Visible)
         ' 次の起動と同じく保存されたファイルから読み直す
         Global.AlphaClock.My.MySettings.Default.Reload()
         Using clock As New frmMain
