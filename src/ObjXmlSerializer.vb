@@ -9,9 +9,9 @@ Public Class ObjXmlSerializer
             '指定されたファイルの作成
             Dim xs As New XmlSerializer(type)
             'シリアル化する
-            Dim fs As New System.IO.FileStream(fileName, System.IO.FileMode.Create)
-            xs.Serialize(fs, Obj)
-            fs.Close()
+            Using fs As New System.IO.FileStream(fileName, System.IO.FileMode.Create)
+                xs.Serialize(fs, Obj)
+            End Using
         Catch ex As Exception
             Return False
         End Try

@@ -68,17 +68,17 @@ Partial Public Class frmMain
         'フォームの大きさが画面に収まるように調節
         Dim Scr As Screen = Screen.FromControl(Me)
         If Scr.Bounds.Right < Me.Bounds.Right Then
-            Me.Left = Scr.Bounds.Width - Me.Width
+            Me.Left = Scr.Bounds.Right - Me.Width
         End If
         If Scr.Bounds.Left > Me.Bounds.Left Then
-            Me.Left = 0
+            Me.Left = Scr.Bounds.Left
         End If
 
         If Scr.Bounds.Bottom < Me.Bounds.Bottom Then
-            Me.Top = Scr.Bounds.Height - Me.Height
+            Me.Top = Scr.Bounds.Bottom - Me.Height
         End If
         If Scr.Bounds.Top > Me.Bounds.Top Then
-            Me.Top = 0
+            Me.Top = Scr.Bounds.Top
         End If
 
         Scr = Nothing
@@ -495,11 +495,13 @@ Partial Public Class frmMain
         Me.ViewRatio = Math.Max(ClientSize.Width / ViewAllSize.Width, ClientSize.Height / ViewAllSize.Height)
         Dim EmSize As Single = Config.FontSize * Me.ViewRatio
 
+        If ViewGPSep IsNot Nothing Then ViewGPSep.Dispose()
         ViewGPSep = GetGraphicsPath(":", EmSize)
         ' The union of the colon and all ten digit bounds gives one shared top edge, so every
         ' glyph gets the same vertical offset.
         Dim RectF As RectangleF = ViewGPSep.GetBounds
         For i As Integer = 0 To 9
+            If ViewGPNums(i) IsNot Nothing Then ViewGPNums(i).Dispose()
             ViewGPNums(i) = GetGraphicsPath(i.ToString, EmSize)
             RectF = RectangleF.Union(RectF, ViewGPNums(i).GetBounds)
         Next
@@ -513,11 +515,13 @@ Partial Public Class frmMain
         ' outline pen.
         matrix.Translate(-ViewGPSep.GetBounds.X, offset)
         ViewGPSep.Transform(matrix)
+        matrix.Dispose()
 
         For i As Integer = 0 To 9
             matrix = New Drawing2D.Matrix
             matrix.Translate(-ViewGPNums(i).GetBounds.X, offset)
             ViewGPNums(i).Transform(matrix)
+            matrix.Dispose()
         Next
     End Sub
 
@@ -565,6 +569,7 @@ Partial Public Class frmMain
         Dim matrix As New Drawing2D.Matrix
         matrix.Translate(x, y)
         result.Transform(matrix)
+        matrix.Dispose()
         Return result
     End Function
 
@@ -619,6 +624,7 @@ Partial Public Class frmMain
                 '枠
                 Dim P As New Pen(EdgeColor, 4)
                 .DrawRectangle(P, New Rectangle(2, 2, Me.ClientSize.Width - 4, Me.ClientSize.Height - 4))
+                P.Dispose()
             End If
 
             '背面
@@ -632,6 +638,7 @@ Partial Public Class frmMain
                 If GPT(i) Is Nothing Then Continue For
                 .DrawPath(P2, GPT(i))
             Next
+            P2.Dispose()
 
             '表
             .SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
@@ -639,7 +646,9 @@ Partial Public Class frmMain
             For j = 0 To GPT.Length - 1
                 If GPT(j) Is Nothing Then Continue For
                 .FillPath(SB, GPT(j))
+                GPT(j).Dispose()
             Next
+            SB.Dispose()
 
         End With
 
@@ -653,6 +662,7 @@ Partial Public Class frmMain
         ' the string at the origin.
         Dim sf As New StringFormat(StringFormatFlags.FitBlackBox Or StringFormatFlags.NoWrap Or StringFormatFlags.NoClip)
         GetGraphicsPath.AddString(text, ViewFontFamily, ViewStyle, emSize, pos, sf)
+        sf.Dispose()
 
     End Function
 
