@@ -10,7 +10,7 @@ Partial Public Class frmMain
     ''' <summary> バージョン情報ウィンドウ </summary>
     Dim WithEvents FrmVersion As frmVersion
     ''' <summary> 経過時間基本 </summary>
-    Dim Now_TicksPer As Long = 10000000
+    Dim Now_TicksPer As Long = TimeSpan.TicksPerSecond
 
     ''' <summary> 現在の時刻 </summary>
     Dim Now As DateTime = DateTime.Now
