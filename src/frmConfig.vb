@@ -55,9 +55,9 @@ Public Class frmConfig
 
         ' Closes the font window so it does not outlive this dialog; a failure while closing is
         ' ignored.
-        If Not Me.FontWindow Is Nothing Then
+        If Not Me.FrmFont Is Nothing Then
             Try
-                Me.FontWindow.Close()
+                Me.FrmFont.Close()
             Catch ex As System.Exception
 
             End Try
@@ -206,27 +206,27 @@ Public Class frmConfig
 
         ' A font window that is no longer visible is treated as finished and replaced, so at most
         ' one is shown at a time.
-        If Not Me.FontWindow Is Nothing AndAlso Me.FontWindow.Visible = False Then
+        If Not Me.FrmFont Is Nothing AndAlso Me.FrmFont.Visible = False Then
             Try
-                Me.FontWindow.Close()
+                Me.FrmFont.Close()
             Catch ex As System.Exception
 
             End Try
-            Me.FontWindow = Nothing
+            Me.FrmFont = Nothing
         End If
 
-        If Me.FontWindow Is Nothing Then
+        If Me.FrmFont Is Nothing Then
             ' The font window gets the same CurrentConfig and reports its edits through its
             ' Changed event.
-            Me.FontWindow = New frmFont(CurrentConfig)
-            Me.FontWindow.Show()
+            Me.FrmFont = New frmFont(CurrentConfig)
+            Me.FrmFont.Show()
         Else
-            Me.FontWindow.Activate()
+            Me.FrmFont.Activate()
         End If
 
     End Sub
-    Private WithEvents FontWindow As frmFont
-    Private Sub FrmFont_Changed() Handles FontWindow.Changed
+    Private WithEvents FrmFont As frmFont
+    Private Sub FrmFont_Changed() Handles FrmFont.Changed
         ' The font window writes FontName itself; this only refreshes the read-only box and passes
         ' the change on.
         Me.txtFontName.Text = CurrentConfig.FontName
